@@ -212,6 +212,12 @@ Public Class FormQuaderno
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         FormInformazioni.ShowDialog()
     End Sub
+    Private Sub FormQuaderno_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not DatiSalvati AndAlso e.CloseReason <> CloseReason.ApplicationExitCall Then
+            e.Cancel = True
+            MostraMessaggiSalvataggio("Esci")
+        End If
+    End Sub
     Private Sub RTB_Trasparente_TextChanged(sender As Object, e As EventArgs) Handles RTB_Trasparente.TextChanged
         DatiSalvati = False
     End Sub
