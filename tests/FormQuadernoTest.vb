@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports QuadernoQuadretti
-
 ''' <summary>
 ''' Drives FormQuaderno as a user would: the form is shown under Xvfb and its controls are clicked.
 ''' The modal dialogs are answered by a timer that finds the open dialog and presses one of its
@@ -44,17 +40,10 @@ Public Class FormQuadernoTest
         End If
     End Sub
 
-    Private Shared Function Trova(Of T As Control)(Contenitore As Control, Optional Testo As String = Nothing) As T
-        For Each Figlio As Control In Contenitore.Controls
-            If TypeOf Figlio Is T AndAlso (Testo Is Nothing OrElse Figlio.Text = Testo) Then Return Figlio
-        Next
-        Return Nothing
-    End Function
-
     Private Sub Premi(Bottone As String, Optional Prima As Action(Of Form) = Nothing)
         Risposte.Enqueue(Sub(Dialogo)
                              If Prima IsNot Nothing Then Prima(Dialogo)
-                             Trova(Of Button)(Dialogo, Bottone).PerformClick()
+                             Dialogo.Controls.OfType(Of Button).First(Function(b) b.Text = Bottone).PerformClick()
                          End Sub)
     End Sub
 
