@@ -62,10 +62,13 @@ Public Class FormQuaderno
     Private Sub DisegnaFoglioQuadretti()
         RecuperaIntervalli()
         RTB_Trasparente.Font = ModuloCaricaFont.CaricaFont
+        Dim InizioSelezione As Integer = RTB_Trasparente.SelectionStart
+        Dim LunghezzaSelezione As Integer = RTB_Trasparente.SelectionLength
         RTB_Trasparente.SelectionStart = 0
         RTB_Trasparente.SelectionLength = RTB_Trasparente.Text.Length
         RTB_Trasparente.Font = ModuloCaricaFont.CaricaFont 'necessario per inizializzare tutto il il contenuto del testo var richtexboxtrasparente
-        RTB_Trasparente.SelectionLength = 0
+        RTB_Trasparente.SelectionStart = InizioSelezione
+        RTB_Trasparente.SelectionLength = LunghezzaSelezione
         ImpostaInterlinea()
         Dim Larghezza As Integer = PanelImmagine.Width
         Dim Altezza As Integer = PanelImmagine.Height
@@ -96,8 +99,12 @@ Public Class FormQuaderno
             For X As Integer = PartenzaOrizzontale To Larghezza Step intervallo
                 g.DrawLine(p, X, 0, X, Altezza)
             Next
+            p.Dispose()
+            B.Dispose()
         End Using
+        Dim ImmaginePrecedente As Image = PanelImmagine.BackgroundImage
         PanelImmagine.BackgroundImage = BitM
+        If ImmaginePrecedente IsNot Nothing Then ImmaginePrecedente.Dispose()
         attivo = True
     End Sub
 

@@ -135,8 +135,10 @@ Public Class FormQuadernoTest
     Public Sub LaBarraCambiaFontEQuadretti()
         Apri()
         Scrivi("ciao")
+        Testo.Select(1, 2)
         Finestra.TrackBarDimensioneFont.Value = 3
         GetType(TrackBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Finestra.TrackBarDimensioneFont, {EventArgs.Empty})
+        Assert.Equal({1, 2}, {Testo.SelectionStart, Testo.SelectionLength})
         Assert.Equal(36, Impostazioni.DimensioneFont)
         Assert.Equal(36, Testo.Font.Size)
         Testo.SelectAll()
