@@ -29,8 +29,8 @@ Partial Class FormQuaderno
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.ButtonAllineaCentro = New System.Windows.Forms.Button()
-        Me.ButtonAllineaSinstra = New System.Windows.Forms.Button()
-        Me.ButtonColorCattaeri = New System.Windows.Forms.Button()
+        Me.ButtonAllineaSinistra = New System.Windows.Forms.Button()
+        Me.ButtonColoreCaratteri = New System.Windows.Forms.Button()
         Me.ButtonColoreSpazioScrittura = New System.Windows.Forms.Button()
         Me.CheckBoxSelezionaArea = New System.Windows.Forms.CheckBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -112,8 +112,8 @@ Partial Class FormQuaderno
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.ButtonAllineaCentro)
-        Me.Panel1.Controls.Add(Me.ButtonAllineaSinstra)
-        Me.Panel1.Controls.Add(Me.ButtonColorCattaeri)
+        Me.Panel1.Controls.Add(Me.ButtonAllineaSinistra)
+        Me.Panel1.Controls.Add(Me.ButtonColoreCaratteri)
         Me.Panel1.Controls.Add(Me.ButtonColoreSpazioScrittura)
         Me.Panel1.Controls.Add(Me.CheckBoxSelezionaArea)
         Me.Panel1.Controls.Add(Me.Label1)
@@ -144,41 +144,41 @@ Partial Class FormQuaderno
         Me.ButtonAllineaCentro.TabIndex = 23
         Me.ButtonAllineaCentro.UseVisualStyleBackColor = False
         '
-        'ButtonAllineaSinstra
+        'ButtonAllineaSinistra
         '
-        Me.ButtonAllineaSinstra.BackColor = System.Drawing.Color.FloralWhite
-        Me.ButtonAllineaSinstra.BackgroundImage = CType(resources.GetObject("ButtonAllineaSinstra.BackgroundImage"), System.Drawing.Image)
-        Me.ButtonAllineaSinstra.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.ButtonAllineaSinstra.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(122, Byte), Integer), CType(CType(71, Byte), Integer))
-        Me.ButtonAllineaSinstra.FlatAppearance.BorderSize = 2
-        Me.ButtonAllineaSinstra.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
-        Me.ButtonAllineaSinstra.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
-        Me.ButtonAllineaSinstra.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonAllineaSinstra.Location = New System.Drawing.Point(48, 355)
-        Me.ButtonAllineaSinstra.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
-        Me.ButtonAllineaSinstra.Name = "ButtonAllineaSinstra"
-        Me.ButtonAllineaSinstra.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Me.ButtonAllineaSinstra.Size = New System.Drawing.Size(80, 70)
-        Me.ButtonAllineaSinstra.TabIndex = 22
-        Me.ButtonAllineaSinstra.UseVisualStyleBackColor = False
+        Me.ButtonAllineaSinistra.BackColor = System.Drawing.Color.FloralWhite
+        Me.ButtonAllineaSinistra.BackgroundImage = CType(resources.GetObject("ButtonAllineaSinistra.BackgroundImage"), System.Drawing.Image)
+        Me.ButtonAllineaSinistra.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.ButtonAllineaSinistra.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(122, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.ButtonAllineaSinistra.FlatAppearance.BorderSize = 2
+        Me.ButtonAllineaSinistra.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
+        Me.ButtonAllineaSinistra.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
+        Me.ButtonAllineaSinistra.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ButtonAllineaSinistra.Location = New System.Drawing.Point(48, 355)
+        Me.ButtonAllineaSinistra.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.ButtonAllineaSinistra.Name = "ButtonAllineaSinistra"
+        Me.ButtonAllineaSinistra.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.ButtonAllineaSinistra.Size = New System.Drawing.Size(80, 70)
+        Me.ButtonAllineaSinistra.TabIndex = 22
+        Me.ButtonAllineaSinistra.UseVisualStyleBackColor = False
         '
-        'ButtonColorCattaeri
+        'ButtonColoreCaratteri
         '
-        Me.ButtonColorCattaeri.BackColor = System.Drawing.Color.FloralWhite
-        Me.ButtonColorCattaeri.BackgroundImage = CType(resources.GetObject("ButtonColorCattaeri.BackgroundImage"), System.Drawing.Image)
-        Me.ButtonColorCattaeri.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.ButtonColorCattaeri.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(122, Byte), Integer), CType(CType(71, Byte), Integer))
-        Me.ButtonColorCattaeri.FlatAppearance.BorderSize = 2
-        Me.ButtonColorCattaeri.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
-        Me.ButtonColorCattaeri.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
-        Me.ButtonColorCattaeri.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonColorCattaeri.Location = New System.Drawing.Point(48, 275)
-        Me.ButtonColorCattaeri.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
-        Me.ButtonColorCattaeri.Name = "ButtonColorCattaeri"
-        Me.ButtonColorCattaeri.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Me.ButtonColorCattaeri.Size = New System.Drawing.Size(80, 70)
-        Me.ButtonColorCattaeri.TabIndex = 21
-        Me.ButtonColorCattaeri.UseVisualStyleBackColor = False
+        Me.ButtonColoreCaratteri.BackColor = System.Drawing.Color.FloralWhite
+        Me.ButtonColoreCaratteri.BackgroundImage = CType(resources.GetObject("ButtonColoreCaratteri.BackgroundImage"), System.Drawing.Image)
+        Me.ButtonColoreCaratteri.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.ButtonColoreCaratteri.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(122, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.ButtonColoreCaratteri.FlatAppearance.BorderSize = 2
+        Me.ButtonColoreCaratteri.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
+        Me.ButtonColoreCaratteri.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(25, Byte), Integer))
+        Me.ButtonColoreCaratteri.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ButtonColoreCaratteri.Location = New System.Drawing.Point(48, 275)
+        Me.ButtonColoreCaratteri.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.ButtonColoreCaratteri.Name = "ButtonColoreCaratteri"
+        Me.ButtonColoreCaratteri.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.ButtonColoreCaratteri.Size = New System.Drawing.Size(80, 70)
+        Me.ButtonColoreCaratteri.TabIndex = 21
+        Me.ButtonColoreCaratteri.UseVisualStyleBackColor = False
         '
         'ButtonColoreSpazioScrittura
         '
@@ -326,7 +326,7 @@ Partial Class FormQuaderno
     Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents ButtonAllineaCentro As Button
-    Friend WithEvents ButtonAllineaSinstra As Button
-    Friend WithEvents ButtonColorCattaeri As Button
+    Friend WithEvents ButtonAllineaSinistra As Button
+    Friend WithEvents ButtonColoreCaratteri As Button
 
 End Class

@@ -345,7 +345,7 @@ Public Class FormQuaderno
         SalvaDocumentoConNome("")
     End Sub
 
-    Private Sub ButtonColorCattaeri_Click(sender As Object, e As EventArgs) Handles ButtonColorCattaeri.Click
+    Private Sub ButtonColoreCaratteri_Click(sender As Object, e As EventArgs) Handles ButtonColoreCaratteri.Click
         Dim colorDialog As New ColorDialog()
         colorDialog.Color = RTB_Trasparente.SelectionColor
         ' The result is not checked. On Cancel the dialog keeps the colour set just above, so the
@@ -355,7 +355,7 @@ Public Class FormQuaderno
         RTB_Trasparente.Focus()
     End Sub
 
-    Private Sub ButtonAllineaSinstra_Click(sender As Object, e As EventArgs) Handles ButtonAllineaSinstra.Click
+    Private Sub ButtonAllineaSinistra_Click(sender As Object, e As EventArgs) Handles ButtonAllineaSinistra.Click
         RTB_Trasparente.SelectionAlignment = HorizontalAlignment.Left
     End Sub
 

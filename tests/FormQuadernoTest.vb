@@ -178,7 +178,7 @@ Public Class FormQuadernoTest
         Scrivi("rosso")
         Testo.SelectAll()
         Scegli(Color.Red)
-        Finestra.ButtonColorCattaeri.PerformClick()
+        Finestra.ButtonColoreCaratteri.PerformClick()
         Testo.SelectAll()
         Assert.Equal(Color.Red.ToArgb(), Testo.SelectionColor.ToArgb())
     End Sub
@@ -189,7 +189,7 @@ Public Class FormQuadernoTest
         Scrivi("riga")
         Finestra.ButtonAllineaCentro.PerformClick()
         Assert.Equal(HorizontalAlignment.Center, Testo.SelectionAlignment)
-        Finestra.ButtonAllineaSinstra.PerformClick()
+        Finestra.ButtonAllineaSinistra.PerformClick()
         Assert.Equal(HorizontalAlignment.Left, Testo.SelectionAlignment)
     End Sub
 
