@@ -17,7 +17,7 @@ Public Class FormQuaderno
     Private attivo As Boolean = False
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormQuaderno_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.DoubleBuffered = True
         ImpostaControlli()
         ' The text box must be docked in PanelFoglio before DisegnaFoglioQuadretti sets fonts and
@@ -178,7 +178,7 @@ Public Class FormQuaderno
     ''' Track bar positions 1 to 5 map to these sizes. ImpostaControlli does the reverse mapping, so
     ''' the two must change together.
     ''' </summary>
-    Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBarDimensioneFont.Scroll
+    Private Sub TrackBarDimensioneFont_Scroll(sender As Object, e As EventArgs) Handles TrackBarDimensioneFont.Scroll
         Select Case TrackBarDimensioneFont.Value
             Case Is = 1
                 My.Settings.DimensioneFont = 24
