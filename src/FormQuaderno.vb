@@ -66,7 +66,7 @@ Public Class FormQuaderno
         Dim LunghezzaSelezione As Integer = RTB_Trasparente.SelectionLength
         RTB_Trasparente.SelectionStart = 0
         RTB_Trasparente.SelectionLength = RTB_Trasparente.Text.Length
-        RTB_Trasparente.Font = ModuloCaricaFont.CaricaFont 'necessario per inizializzare tutto il il contenuto del testo var richtexboxtrasparente
+        RTB_Trasparente.Font = ModuloCaricaFont.CaricaFont 'necessario per inizializzare tutto il contenuto del testo di RTB_Trasparente
         RTB_Trasparente.SelectionStart = InizioSelezione
         RTB_Trasparente.SelectionLength = LunghezzaSelezione
         ImpostaInterlinea()
